@@ -32,8 +32,11 @@ aspostgres psql -qAtc "SELECT 1 FROM pg_database WHERE datname = 'laundry'" | gr
 PGPASSWORD=laundry PGOPTIONS='-c client_min_messages=warning' \
     psql -h 127.0.0.1 -U laundry -d laundry -q -v ON_ERROR_STOP=1 -f src/schema.sql
 
-# Build into site/bin, and put the scripts served from outside the repository into site/Scripts.
-dotnet build src/App.vbproj -nologo -v q
+# Build into site/bin (with the tests for ./run.sh test); copy the scripts served from
+# outside the repository into site/Scripts.
+project=src/App.vbproj
+if [ "${1:-}" = test ]; then project=tests/Tests.vbproj; fi
+dotnet build "$project" -nologo -v q
 mkdir -p site/Scripts .run
 cp node_modules/jquery/dist/jquery.min.js site/Scripts/jquery-1.6.4.min.js
 cp node_modules/jquery/dist/jquery.js site/Scripts/jquery-1.6.4.js
@@ -55,7 +58,7 @@ for _ in $(seq 60); do
 done
 
 if [ "${1:-}" = test ]; then
-    dotnet test tests/Tests.vbproj -nologo
+    dotnet test tests/Tests.vbproj --no-build -nologo
 else
     echo "Serving http://127.0.0.1:8080/Laundry/IssueAndReceipts.aspx (Ctrl+C stops)"
     wait "$web"
