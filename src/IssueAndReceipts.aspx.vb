@@ -2,7 +2,6 @@ Imports System.Data
 Imports System.Reflection
 Imports Cylaza.Mediware.CAS.Domain
 Imports System.Web
-Imports System.Web.Services
 
 Partial Class Laundry_IssueAndReceipts
     Inherits System.Web.UI.Page
@@ -29,7 +28,7 @@ Partial Class Laundry_IssueAndReceipts
                 txtTOdate.Value = _genFun.GetDateString(Now.Date, "dd/MM/yyyy")
                 ' The configured look-back days are negated so that AddDays moves back. For
                 ' example, 7 days on 15/03 gives a from date of 08/03.
-                Dim _Bakdays As Integer = New LaundryBLL().GetLaundryQueryBackdays(Trim(Session("HoCode")).ToString)
+                Dim _Bakdays As Integer = _LaundryBLL.GetLaundryQueryBackdays(Trim(Session("HoCode")))
                 _Bakdays = -1 * _Bakdays
                 txtFRMdate.Value = _genFun.GetDateString(Now.Date.AddDays(_Bakdays), "dd/MM/yyyy")
                 hidFrmDate.Value = txtFRMdate.Value
@@ -38,8 +37,7 @@ Partial Class Laundry_IssueAndReceipts
                 txtDateSearch.Focus()
                 _genFun.RunScript(Me, "resizeDiv();", True)
             Catch ex As Exception
-                Dim _err As New GenFunction
-                _err.AddToLogFile("Method : " & MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
+                _genFun.AddToLogFile("Method : " & MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
             End Try
         End If
 
@@ -169,8 +167,7 @@ Partial Class Laundry_IssueAndReceipts
             _genFun.RunScript(Me, "$(ContentPlaceHolder1_txtDNSSearch).focus();", False)
             _genFun.RunScript(Me, "$(ContentPlaceHolder1_txtDNSSearch).click();", False)
         Catch ex As Exception
-            Dim _err As New GenFunction
-            _err.AddToLogFile("Method : " & MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
+            _genFun.AddToLogFile("Method : " & MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
         End Try
     End Sub
 
@@ -185,7 +182,7 @@ Partial Class Laundry_IssueAndReceipts
     Protected Sub btnClear_Click(sender As Object, e As EventArgs) Handles btnClear.Click
         txtDNSSearch.Value = ""
         txtTOdate.Value = _genFun.GetDateString(Now.Date, "dd/MM/yyyy")
-        Dim _Bakdays As Integer = New LaundryBLL().GetLaundryQueryBackdays(Trim(Session("HoCode")).ToString)
+        Dim _Bakdays As Integer = _LaundryBLL.GetLaundryQueryBackdays(Trim(Session("HoCode")))
         _Bakdays = -1 * _Bakdays
         txtFRMdate.Value = _genFun.GetDateString(Now.Date.AddDays(_Bakdays), "dd/MM/yyyy")
         hidFrmDate.Value = txtFRMdate.Value
